@@ -8,7 +8,7 @@ Public Class uPMDUtils
     End Function
 
     Public Function CheckPacemakerDriveStillPresent() As Boolean
-        Dim Present As Boolean = False
+        Dim Present As Boolean = PacemakerInfo.FindPacemakerDrive
         If Not Present Then
             PacemakerInfo.PacemakerDrive = ""
             PacemakerInfo.PacemakerPresent = False

@@ -23,8 +23,6 @@ Partial Public Class fmMain
     Private Const DBT_DEVICEARRIVAL = &H8000
     Private Const DBT_DEVICEREMOVECOMPLETE = &H8004
 
-    ' Displayed in the analysis view
-    Public ProblemTracks As Integer
 #End Region
 
     Public Property AppMode() As ApplicationMode
@@ -500,7 +498,7 @@ Partial Public Class fmMain
         End If
     End Sub
 
-    Private Sub gvMixes_CustomUnboundColumnData(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs)
+    Private Sub gvMixes_CustomUnboundColumnData(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs) Handles gvMixes.CustomUnboundColumnData
         ' Handles any custom columns in the Mixes view
         If e.IsGetData Then
             ' Provide the track duration
@@ -609,6 +607,7 @@ Partial Public Class fmMain
         Else
             CurrentDBConnection = MyPCUtils.PacemakerInfo.DBConnection
         End If
+        PMDCheck = SelectedLibrary = LibraryType.Pacemaker
 
         sbiStatus.Caption = "Querying tracks available..."
         Application.DoEvents()

@@ -166,7 +166,7 @@ Partial Public Class fmMain
     End Function
 
     ''' <summary>
-    ''' For cases, the view is the expanded detail of the focused mix (level 0). It can be Nothing
+    ''' For cases, the view is the expanded detail of the focused case (level 0). It can be Nothing
     ''' when no detail is open, which callers check.
     ''' </summary>
     Private Function GetCurrentGridView() As GridView
@@ -174,7 +174,7 @@ Partial Public Class fmMain
 
         Select Case CurrentViewOpt
             Case DBUtils.DBViewOption.Cases
-                grd = DirectCast(gvMixes.GetDetailView(gvMixes.FocusedRowHandle, 0), GridView)
+                grd = DirectCast(gvCases.GetDetailView(gvCases.FocusedRowHandle, 0), GridView)
             Case DBUtils.DBViewOption.Mixes
                 grd = gvMixTracks
             Case Else

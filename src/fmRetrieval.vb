@@ -179,6 +179,23 @@ Public Class fmRetrieval
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the dialog and copies the tracks' files from the device's music folder into the folders
+    ''' that FilenameTemplate builds. The worker and its monitor start once the dialog is shown.
+    ''' </summary>
+    Public Sub RetrieveTracks(ByVal Tracks As DataRow(), ByVal MusicFolder As String)
+        W = New RetrievalWorker(Tracks, MusicFolder, FilenameTemplate, ARTIST_TAG, GENRE_TAG, ALBUM_TAG, TITLE_TAG)
+        MyProgressBar.Properties.Maximum = Tracks.Length
+        Me.ShowDialog()
+    End Sub
+
+    Private Sub fmRetrieval_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        WorkerThread = New Threading.Thread(AddressOf W.Run)
+        MonitorThread = New Threading.Thread(AddressOf Monitor)
+        WorkerThread.Start()
+        MonitorThread.Start()
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' All done, close down!
         Me.Close()

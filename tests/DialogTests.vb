@@ -1,0 +1,64 @@
+Imports PMExplorer
+
+''' <summary>The dialogs the main window opens: Relocate Tracks and About.</summary>
+Public Class DialogTests
+    Private ReadOnly Library As String = SampleLibrary()
+
+    Private Function Locations() As String()
+        Return New DBUtils().GetDataTable(EditorDB(Library), "Select location from Tracks").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    Private Function Relocate(ByVal OriginalPath As String, ByVal NewPath As String) As List(Of String)
+        Dim Messages As List(Of String) = Nothing
+        OnUiThread(Sub()
+                       Using Main = OpenMain(Library & "/config")
+                           Messages = Answering(Sub() Main.bbiRelocateLibrary.PerformClick(),
+                                                Sub(Dialog)
+                                                    With CType(Dialog, fmRelocateDialog)
+                                                        .txtOriginalPath.Text = OriginalPath
+                                                        .txtNewPath.Text = NewPath
+                                                        .btnOK.PerformClick()
+                                                    End With
+                                                End Sub)
+                       End Using
+                   End Sub)
+        Return Messages
+    End Function
+
+    <Fact>
+    Public Sub RelocateRewritesTheLocationsThatHoldThePath()
+        Assert.Equal({"10 Track(s) updated"}, Relocate(Library & "/music", "/media/usb/music"))
+        Assert.All(Locations(), Sub(l) Assert.StartsWith("/media/usb/music/", l))
+    End Sub
+
+    <Fact>
+    Public Sub RelocateRefusesAnEmptyOriginalPath()
+        Dim Before As String() = Locations()
+        Assert.Equal({"Original path was not specified"}, Relocate("", "/media/usb/music"))
+        Assert.Equal(Before, Locations())
+    End Sub
+
+    <Fact>
+    Public Sub ApplicationButtonOpensAbout()
+        OnUiThread(Sub()
+                       Using Main = OpenMain(Library & "/config")
+                           Dim Shown As Form = Nothing
+                           Dim All As New List(Of Control)
+                           Dim Walk As Action(Of Control) = Sub(c)
+                                                                All.Add(c)
+                                                                For Each Child As Control In c.Controls
+                                                                    Walk(Child)
+                                                                Next
+                                                            End Sub
+                           Walk(Main.MyRibbonControl)
+                           Answering(Sub() All.OfType(Of Button).First(Function(b) b.Text = "Pacemaker Explorer").PerformClick(),
+                                     Sub(Dialog)
+                                         Shown = Dialog
+                                         Dialog.Close()
+                                     End Sub)
+                           Assert.IsType(Of fmAbout)(Shown)
+                           Assert.Equal("PMExplorer", CType(Shown, fmAbout).lblProduct.Text)
+                       End Using
+                   End Sub)
+    End Sub
+End Class
