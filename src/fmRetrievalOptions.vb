@@ -30,6 +30,7 @@ Public Class fmRetrievalOptions
     End Sub
 
     Private Sub txtRootFolder_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRootFolder.TextChanged
+        ItemsSelector.RootFolder = txtRootFolder.Text
     End Sub
 
     Private Sub ItemsSelector_OnStructureChanged() Handles ItemsSelector.OnStructureChanged

@@ -47,22 +47,35 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub RetrieveCopiesIntoTheTemplatesFoldersThenSkips()
+    Public Sub RetrieveCopiesTheTickedTracksIntoTheChosenFoldersThenSkips()
         Dim Out As String = NewFolder()
-        Dim Rows As DataRow() = New DBUtils().ViewDBTracks("Data Source=" & Folder & "/.Pacemaker/Music.DB", "title not in ('Low Tide', 'Echo Chamber')").Select()
-        For Each Run In {1, 2}
-            OnUiThread(Sub()
-                           Dim Retrieval As New fmRetrieval With {.FilenameTemplate = Out & "\<Genre>\<Artist>\<Title>"}
-                           Answering(Sub() Retrieval.RetrieveTracks(Rows, Folder & "\.Pacemaker\Music"),
-                                     Sub(Shown) If Retrieval.btnClose.Visible Then Retrieval.btnClose.PerformClick())
-                               Assert.Equal("Retrieval complete", Retrieval.ProgressPanel1.Description)
-                           Assert.Equal(If(Run = 1, 8, 0), Retrieval.TracksRetrieved)
-                           Assert.Equal(If(Run = 1, 0, 8), Retrieval.TracksSkipped)
-                           Assert.Equal(0, Retrieval.TracksRemaining)
-                       End Sub)
-        Next
-        Assert.True(File.Exists(Out & "/Deep House/Kid Meridian/Deep Blue.mp3"))
-        Assert.True(File.Exists(Out & "/Techno/Static Hearts/Night Shift.wav"))
-        Assert.Equal(8, Directory.GetFiles(Out, "*", SearchOption.AllDirectories).Length)
+        WithDevice(Sub(Main)
+                       Main.bbiViewDBTracks.PerformClick()
+                       Dim Grid = Grids(Main.grdDBTracks)(0)
+                       For Each i In {0, 2, 5}
+                           Grid.Rows(i).Cells(0).Value = True
+                       Next
+                       For Each Run In {1, 2}
+                           Dim Retrieval As fmRetrieval = Nothing
+                           Answering(Sub() Main.bbiRetrieveFromPMD.PerformClick(),
+                                     Sub(Shown)
+                                         If TypeOf Shown Is fmRetrievalOptions Then
+                                             With CType(Shown, fmRetrievalOptions)
+                                                 .txtRootFolder.Text = Out
+                                                 .ItemsSelector.SelectItem(1)
+                                                 .btnOK.PerformClick()
+                                             End With
+                                         Else
+                                             Retrieval = Shown
+                                             If Retrieval.btnClose.Visible Then Retrieval.btnClose.PerformClick()
+                                         End If
+                                     End Sub)
+                           Assert.Equal("Retrieval complete", Retrieval.ProgressPanel1.Description)
+                           Assert.Equal(If(Run = 1, 3, 0), Retrieval.TracksRetrieved)
+                           Assert.Equal(If(Run = 1, 0, 3), Retrieval.TracksSkipped)
+                       Next
+                   End Sub)
+        Assert.Equal({Out & "/Deep House/Kid Meridian/Deep Blue.mp3", Out & "/House/Aurora Lane/Morning Drive.mp3", Out & "/Techno/Static Hearts/Night Shift.wav"},
+                     Directory.GetFiles(Out, "*", SearchOption.AllDirectories).OrderBy(Function(f) f))
     End Sub
 End Class

@@ -8,10 +8,14 @@ Public Class DialogTests
         Return New DBUtils().GetDataTable(EditorDB(Library), "Select location from Tracks").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
     End Function
 
-    Private Function Relocate(ByVal OriginalPath As String, ByVal NewPath As String) As List(Of String)
+    Private Function Relocate(ByVal OriginalPath As String, ByVal NewPath As String, Optional ByVal Artist As String = Nothing) As List(Of String)
         Dim Messages As List(Of String) = Nothing
         OnUiThread(Sub()
                        Using Main = OpenMain(Library & "/config")
+                           If Artist IsNot Nothing Then
+                               Main.bbiViewDBTracks.PerformClick()
+                               Main.TrackFilter.leArtistFilter.EditValue = Artist
+                           End If
                            Messages = Answering(Sub() Main.bbiRelocateLibrary.PerformClick(),
                                                 Sub(Dialog)
                                                     With CType(Dialog, fmRelocateDialog)
@@ -29,6 +33,13 @@ Public Class DialogTests
     Public Sub RelocateRewritesTheLocationsThatHoldThePath()
         Assert.Equal({"10 Track(s) updated"}, Relocate(Library & "/music", "/media/usb/music"))
         Assert.All(Locations(), Sub(l) Assert.StartsWith("/media/usb/music/", l))
+    End Sub
+
+    <Fact>
+    Public Sub RelocateKeepsToTheTrackFilter()
+        Assert.Equal({"2 Track(s) updated"}, Relocate(Library & "/music", "/media/usb/music", "Nova Coast"))
+        Assert.Equal(2, Locations().Count(Function(l) l.StartsWith("/media/usb/music/Nova Coast - ")))
+        Assert.Equal(8, Locations().Count(Function(l) l.StartsWith(Library & "/music/")))
     End Sub
 
     <Fact>

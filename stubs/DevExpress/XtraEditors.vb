@@ -323,7 +323,6 @@ Namespace DevExpress.XtraEditors
     Public Class ButtonEdit
         Inherits UserControl
 
-        Private ReadOnly ButtonBar As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False}
         Private ReadOnly m_Properties As RepositoryItemButtonEdit
         Private m_EditValue As Object
 
@@ -338,7 +337,6 @@ Namespace DevExpress.XtraEditors
             m_Properties = Properties
             Properties.Owner = Me
             Height = 24
-            Controls.Add(ButtonBar)
         End Sub
 
         Public ReadOnly Property Properties As RepositoryItemButtonEdit
@@ -374,13 +372,13 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Friend Sub ShowButtons()
-            ButtonBar.Controls.Clear()
             For Each Item In Properties.Buttons.Where(Function(b) b.Kind <> ButtonPredefines.Combo AndAlso b.Visible)
                 Dim Target As EditorButton = Item
-                Dim Button As New Button With {.Text = "x", .Width = 24, .Height = Height}
+                Dim Button As New Button With {.Text = "x", .Width = 24, .Dock = DockStyle.Right, .Padding = Padding.Empty}
                 Call New ToolTip().SetToolTip(Button, Item.ToolTip)
                 AddHandler Button.Click, Sub() PerformClick(Target)
-                ButtonBar.Controls.Add(Button)
+                Controls.Add(Button)
+                Button.SendToBack()
             Next
         End Sub
     End Class

@@ -534,7 +534,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Public Sub BestFitColumns()
-            Grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
+            Grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
     End Class
 End Namespace
