@@ -73,3 +73,24 @@ Public Class DialogTests
                    End Sub)
     End Sub
 End Class
+
+Public Class RetrievalOptionsTests
+    <Fact>
+    Public Sub TheChosenFieldsInTheirOrderMakeTheTemplate()
+        OnUiThread(Sub()
+                       Using Options As New fmRetrievalOptions
+                           Options.Show()
+                           Options.txtRootFolder.Text = "/music"
+                           Assert.Equal("/music\<Genre>\<Title>", Options.FilenameTemplate)
+                           Options.ItemsSelector.SelectItem(1)
+                           Options.ItemsSelector.lbxSelectedFields.SelectedIndex = 1
+                           Options.ItemsSelector.btnTrackUp.PerformClick()
+                           Assert.Equal("/music\<Artist>\<Genre>\<Title>", Options.FilenameTemplate)
+                           Options.ItemsSelector.btnTrackDn.PerformClick()
+                           Options.ItemsSelector.UnSelectItem(1)
+                           Assert.Equal("/music\<Genre>\<Title>", Options.FilenameTemplate)
+                           Assert.Equal({"Album", "Artist"}, Options.ItemsSelector.lbxAvailableFields.Items.Cast(Of String))
+                       End Using
+                   End Sub)
+    End Sub
+End Class

@@ -85,6 +85,9 @@ Public Class MainWindowTests
                      Assert.Equal(1, Main.gvTracks.DataRowCount)
                      Filter.btnClearFilters.PerformClick()
                      Assert.Equal(10, Main.gvTracks.DataRowCount)
+                     Filter.leYearFilter.ItemIndex = CType(Filter.leYearFilter.Properties.DataSource, DataTable).Rows.Cast(Of DataRow).ToList().FindIndex(Function(r) r("YearDesc") = "2009")
+                     Assert.Equal({"Nova Coast", "Nova Coast"}, Enumerable.Range(0, Main.gvTracks.DataRowCount).Select(Function(i) Main.gvTracks.GetRowCellValue(i, "artist")))
+                     Filter.leYearFilter.PerformClick(Filter.leYearFilter.Properties.Buttons(1))
                      Filter.leFormatFilter.EditValue = "wav"
                      Main.bbiCheckAndFix.PerformClick()
                      Assert.Equal(2, Main.gvTrackChecks.DataRowCount)
@@ -151,6 +154,8 @@ Public Class MainWindowTests
                      ' Fix This Track: the picker is answered with an existing file.
                      Main.gvTrackChecks.FocusedRowHandle = 0
                      Assert.True(Main.bbiFixProblem.Enabled)
+                     Answering(Sub() Main.bbiFixProblem.PerformClick(), Sub(Picker) Picker.Close())
+                     Assert.Equal(2, Main.ProblemTracks)
                      Dim Replacement As String = Library & "/music/Aurora Lane - City Pulse.mp3"
                      Answering(Sub() Main.bbiFixProblem.PerformClick(), Sub(Picker) AnswerPicker(Picker, Replacement))
                      Assert.Equal(1, Main.ProblemTracks)
