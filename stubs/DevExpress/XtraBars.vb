@@ -89,12 +89,6 @@ Namespace DevExpress.XtraBars
         Protected Overridable Sub OnPress()
         End Sub
 
-        Protected Function GroupMembers(ByVal GroupIndex As Integer) As IEnumerable(Of BarItem)
-            If GroupIndex = 0 OrElse Manager Is Nothing Then Return New BarItem() {}
-            Return Manager.Where(Function(i) i IsNot Me AndAlso i.GetType() Is Me.GetType() AndAlso
-                                     CType(i, Object).GroupIndex = GroupIndex)
-        End Function
-
         Friend Overridable Function CreateLink(ByVal LargeImage As Image) As Control
             Dim b As New Button With {.TextImageRelation = TextImageRelation.ImageAboveText, .AutoSize = True,
                                       .MinimumSize = New Size(72, 0), .Image = LargeImage, .FlatStyle = FlatStyle.Flat}
@@ -115,13 +109,25 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    Public Class BarButtonItem
+    ''' <summary>Items of one kind that share a GroupIndex other than 0 act as radio buttons.</summary>
+    Public Class BarBaseButtonItem
         Inherits BarItem
+
+        Public Property GroupIndex As Integer
+
+        Protected Function GroupMembers() As List(Of BarBaseButtonItem)
+            If GroupIndex = 0 OrElse Manager Is Nothing Then Return New List(Of BarBaseButtonItem)
+            Return Manager.OfType(Of BarBaseButtonItem).Where(Function(i) i IsNot Me AndAlso i.GetType() Is Me.GetType() AndAlso
+                                                                  i.GroupIndex = GroupIndex).ToList()
+        End Function
+    End Class
+
+    Public Class BarButtonItem
+        Inherits BarBaseButtonItem
 
         Private m_Down As Boolean
 
         Public Property ButtonStyle As BarButtonStyle
-        Public Property GroupIndex As Integer
 
         ''' <summary>Setting Down on a grouped item releases the others of its group.</summary>
         Public Property Down As Boolean
@@ -131,7 +137,7 @@ Namespace DevExpress.XtraBars
             Set(ByVal value As Boolean)
                 m_Down = value
                 If value Then
-                    For Each Other As BarButtonItem In GroupMembers(GroupIndex)
+                    For Each Other As BarButtonItem In GroupMembers()
                         Other.Down = False
                     Next
                 End If
@@ -150,12 +156,11 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarCheckItem
-        Inherits BarItem
+        Inherits BarBaseButtonItem
 
         Private m_Checked As Boolean
 
         Public Event CheckedChanged As ItemClickEventHandler
-        Public Property GroupIndex As Integer
 
         ''' <summary>
         ''' Checking a grouped item unchecks the others of its group. CheckedChanged is raised for
@@ -171,7 +176,7 @@ Namespace DevExpress.XtraBars
                 UpdateLinks()
                 RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me))
                 If value Then
-                    For Each Other As BarCheckItem In GroupMembers(GroupIndex).ToList()
+                    For Each Other As BarCheckItem In GroupMembers()
                         Other.Checked = False
                     Next
                 End If
