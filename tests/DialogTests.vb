@@ -54,15 +54,7 @@ Public Class DialogTests
         OnUiThread(Sub()
                        Using Main = OpenMain(Library & "/config")
                            Dim Shown As Form = Nothing
-                           Dim All As New List(Of Control)
-                           Dim Walk As Action(Of Control) = Sub(c)
-                                                                All.Add(c)
-                                                                For Each Child As Control In c.Controls
-                                                                    Walk(Child)
-                                                                Next
-                                                            End Sub
-                           Walk(Main.MyRibbonControl)
-                           Answering(Sub() All.OfType(Of Button).First(Function(b) b.Text = "Pacemaker Explorer").PerformClick(),
+                           Answering(Sub() AllControls(Main.MyRibbonControl).OfType(Of Button).First(Function(b) b.Text = "Pacemaker Explorer").PerformClick(),
                                      Sub(Dialog)
                                          Shown = Dialog
                                          Dialog.Close()

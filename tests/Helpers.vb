@@ -114,6 +114,11 @@ Public Module Helpers
         Return Target.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Target)
     End Function
 
+    ''' <summary>The control and all the controls inside it.</summary>
+    Public Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return {Parent}.Concat(Parent.Controls.Cast(Of Control).SelectMany(Function(c) AllControls(c)))
+    End Function
+
     ''' <summary>The grids a GridControl shows: the main view's, then the detail view's.</summary>
     Public Function Grids(ByVal Grid As Control) As DataGridView()
         Return Grid.Controls.OfType(Of DataGridView).ToArray()

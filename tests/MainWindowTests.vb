@@ -179,14 +179,7 @@ Public Class MainWindowTests
 
     ''' <summary>Types the file name into the open file dialog and presses its Open button.</summary>
     Private Sub AnswerPicker(ByVal Picker As Form, ByVal FileName As String)
-        Dim All As New List(Of Control)
-        Dim Walk As Action(Of Control) = Sub(c)
-                                             All.Add(c)
-                                             For Each Child As Control In c.Controls
-                                                 Walk(Child)
-                                             Next
-                                         End Sub
-        Walk(Picker)
+        Dim All = AllControls(Picker)
         All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
         All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
     End Sub
