@@ -74,6 +74,8 @@ Partial Public Class fmMain
                 beiCheckProgress.EditValue += 1
                 Application.DoEvents()
             Next
+            ' Writes the count to the label again, also when no problem replaced the "Checking" text.
+            ProblemTracks = ProblemTracks
             ' Int32.MinValue marks no focused row. The Fix button is re-evaluated here because the
             ' focused row's result changed without focus moving.
             If gvTrackChecks.FocusedRowHandle <> Int32.MinValue Then

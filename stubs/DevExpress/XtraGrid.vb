@@ -407,6 +407,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Shown.ReadOnly = Not (OptionsBehavior.Editable AndAlso Column.UnboundType = UnboundColumnType.Boolean)
                 Grid.Columns.Add(Shown)
             Next
+            If Grid.ColumnCount > 0 Then Grid.RowCount = Rows.Count
             Syncing = False
         End Sub
 
