@@ -181,10 +181,15 @@ Public Class MainWindowTests
                  End Sub)
     End Sub
 
-    ''' <summary>Types the file name into the open file dialog and presses its Open button.</summary>
+    ''' <summary>
+    ''' Goes to the file's folder in the open file dialog (it may start in a Desktop folder that
+    ''' does not exist), then types the file name; each time its Open button is pressed.
+    ''' </summary>
     Private Sub AnswerPicker(ByVal Picker As Form, ByVal FileName As String)
         Dim All = AllControls(Picker)
-        All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
-        All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+        For Each Typed As String In {Path.GetDirectoryName(FileName), FileName}
+            All.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Typed
+            All.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+        Next
     End Sub
 End Class
