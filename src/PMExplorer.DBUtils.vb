@@ -37,7 +37,11 @@ Public Class DBUtils
 
     Public Function ConvertToJuceTimestamp(ByVal SrcDate As DateTime) As Long
         ' Milliseconds since the epoch, so one second after it gives 1000. The Double is rounded
-        ' into the Long.
+        ' into the Long. The hour that ConvertFromJuceTimestamp adds in daylight saving time is
+        ' taken off again.
+        If SrcDate.IsDaylightSavingTime Then
+            SrcDate = DateAdd(DateInterval.Hour, -1, SrcDate)
+        End If
         Dim juceTimestamp As Long = SrcDate.Subtract(New DateTime(1970, 1, 1)).TotalMilliseconds
         Return juceTimestamp
     End Function
@@ -50,37 +54,41 @@ Public Class DBUtils
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SQLiteConnection(DBConnStr)
-            conn.Open()
-            Dim command As New SQLiteCommand(conn)
-            command.CommandText = sql
-            Dim dr As SQLiteDataReader = command.ExecuteReader()
-            dt.Load(dr)
-            dr.Close()
-            conn.Close()
+            Using conn As New SQLiteConnection(DBConnStr)
+                conn.Open()
+                Dim command As New SQLiteCommand(conn)
+                command.CommandText = sql
+                Dim dr As SQLiteDataReader = command.ExecuteReader()
+                dt.Load(dr)
+                dr.Close()
+                conn.Close()
+            End Using
         Catch
         End Try
         Return dt
     End Function
 
     Public Function ExecuteNonQuery(ByVal DBConnStr As String, ByVal sql As String) As Integer
-        Dim conn As New SQLiteConnection(DBConnStr)
-        conn.Open()
-        Dim command As New SQLiteCommand(conn)
-        command.CommandText = sql
-        Dim retVal As Integer = command.ExecuteNonQuery
-        conn.Close()
-        Return retVal
+        Using conn As New SQLiteConnection(DBConnStr)
+            conn.Open()
+            Dim command As New SQLiteCommand(conn)
+            command.CommandText = sql
+            Dim retVal As Integer = command.ExecuteNonQuery
+            conn.Close()
+            Return retVal
+        End Using
     End Function
 
     Public Function ExecuteScalar(ByVal DBConnStr As String, ByVal sql As String) As Integer
-        Dim conn As New SQLiteConnection(DBConnStr)
-        conn.Open()
-        Dim command As New SQLiteCommand(conn)
-        command.CommandText = sql
-        Dim scalar = command.ExecuteScalar()
-        conn.Close()
-        If scalar <> Nothing Then
+        Dim scalar
+        Using conn As New SQLiteConnection(DBConnStr)
+            conn.Open()
+            Dim command As New SQLiteCommand(conn)
+            command.CommandText = sql
+            scalar = command.ExecuteScalar()
+            conn.Close()
+        End Using
+        If scalar IsNot Nothing AndAlso Not IsDBNull(scalar) Then
             Return scalar
         Else
             Return 0

@@ -35,7 +35,8 @@ Public Class RetrievalWorker
     ''' <summary>
     ''' The source is the track's location with "/pmdb_tracks" swapped for the music folder. The
     ''' destination is the template with its tags (in any case) replaced by the track's fields, plus
-    ''' the source's extension. A destination that exists already is skipped.
+    ''' the source's extension. A destination that exists already, or a source that is missing, is
+    ''' skipped.
     ''' </summary>
     Public Sub Run()
         For Each Track As DataRow In Tracks
@@ -48,7 +49,7 @@ Public Class RetrievalWorker
                 Dest = Regex.Replace(Dest, Regex.Escape(Tag.Key), Function(m) Value, RegexOptions.IgnoreCase)
             Next
             DestTrackFilename = Dest & Path.GetExtension(SourceTrackFilename)
-            If File.Exists(DestTrackFilename) Then
+            If File.Exists(DestTrackFilename) OrElse Not File.Exists(SourceTrackFilename) Then
                 TracksSkipped += 1
             Else
                 Directory.CreateDirectory(DestTrackFilename.Substring(0, DestTrackFilename.LastIndexOfAny({"\"c, "/"c})))

@@ -147,9 +147,8 @@ Partial Public Class fmMain
         UpdatePacemakerPresent(MyPMDUtils.PacemakerInfo.PacemakerPresent, MyPMDUtils.PacemakerInfo.MusicDBExists)
         bbiSelectEditor.Enabled = MyPCUtils.PacemakerInfo.MusicDBExists
         bbiSelectPacemaker.Enabled = MyPMDUtils.PacemakerInfo.PacemakerPresent
-        ' These lines must follow UpdatePacemakerPresent, which set the view buttons from the
-        ' device. The Editor library is the starting selection, so the buttons are reset to the
-        ' editor database state.
+        ' The Editor library is the starting selection, so the view buttons follow the editor
+        ' database.
         bbiViewDBCases.Enabled = MyPCUtils.PacemakerInfo.MusicDBExists
         bbiViewDBMixes.Enabled = MyPCUtils.PacemakerInfo.MusicDBExists
         bbiViewDBTracks.Enabled = MyPCUtils.PacemakerInfo.MusicDBExists
@@ -197,15 +196,14 @@ Partial Public Class fmMain
         If SelectedLibrary = LibraryType.Pacemaker Then
             ' This block runs only when the Pacemaker library is selected, so each condition comes
             ' down to IsPresent AndAlso MusicDBIsPresent. With the Editor library selected, the
-            ' check items keep their previous enabled state.
+            ' check items and the view buttons keep the editor database's state.
             bciCheckTracks.Enabled = ((SelectedLibrary <> LibraryType.Pacemaker OrElse IsPresent) AndAlso MusicDBIsPresent)
             bciCheckCases.Enabled = ((SelectedLibrary <> LibraryType.Pacemaker OrElse IsPresent) AndAlso MusicDBIsPresent)
             bciCheckMixes.Enabled = ((SelectedLibrary <> LibraryType.Pacemaker OrElse IsPresent) AndAlso MusicDBIsPresent)
+            bbiViewDBCases.Enabled = (IsPresent AndAlso MusicDBIsPresent)
+            bbiViewDBMixes.Enabled = (IsPresent AndAlso MusicDBIsPresent)
+            bbiViewDBTracks.Enabled = (IsPresent AndAlso MusicDBIsPresent)
         End If
-        ' The view buttons follow the device state whichever library is selected.
-        bbiViewDBCases.Enabled = (IsPresent AndAlso MusicDBIsPresent)
-        bbiViewDBMixes.Enabled = (IsPresent AndAlso MusicDBIsPresent)
-        bbiViewDBTracks.Enabled = (IsPresent AndAlso MusicDBIsPresent)
 
         ' Don't allow the Pacemaker library to be selected if the device isn't connected
         bbiSelectPacemaker.Enabled = IsPresent

@@ -11,7 +11,7 @@ Public Class fmRetrieval
     Private m_FilenameTemplate As String = ""
     Private m_TracksRemaining As Integer
     Private m_TracksRetrieved As Integer
-    Private m_TracksSkipped As Integer          ' Number of files skipped because they already exist
+    Private m_TracksSkipped As Integer          ' Number of files skipped because they already exist or are missing
     Private m_DestTrackFilename As String
     Private m_SourceTrackFilename As String
     Private m_CurrentTrack As String
@@ -112,11 +112,11 @@ Public Class fmRetrieval
     Private Sub Monitor()
         Dim bCancel As Boolean
         bCancel = False
-        While WorkerThread.ThreadState <> Threading.ThreadState.Stopped And Not m_CancelPressed
+        While WorkerThread.ThreadState <> Threading.ThreadState.Stopped And Not W.CancelledByUser
             UpdateUI(W.CurrentTrack, W.SourceTrackFilename, W.DestTrackFilename, W.TracksRemaining, W.TracksRetrieved, W.TracksSkipped, bCancel)
             ' Runs off the UI thread and polls the worker every 250 ms until the worker thread
-            ' stops or Cancel is pressed. All control updates therefore go through UpdateUI and
-            ' WorkerDone.
+            ' stops or has been told of Cancel and aborted. All control updates therefore go
+            ' through UpdateUI and WorkerDone.
             If W.CancelledByUser <> m_CancelPressed Then
                 W.CancelledByUser = m_CancelPressed
                 If W.CancelledByUser Then

@@ -105,8 +105,8 @@ Public Class ucItemsSelector
         BuildFolderExample()
     End Sub
 
-    Private Sub lbxSelectedFields_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxSelectedFields.SelectedIndexChanged
-        UpdateUpDownButtonStates()
+    Private Sub lbxSelectedFields_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxSelectedFields.SelectedIndexChanged, lbxAvailableFields.SelectedIndexChanged
+        UpdateButtonStates()
     End Sub
 
     ''' <summary>

@@ -75,6 +75,11 @@ Public Class RetrievalOptionsTests
                            Options.txtRootFolder.Text = "/music"
                            Assert.Equal("/music\<Genre>\<Title>", Options.FilenameTemplate)
                            Options.ItemsSelector.SelectItem(1)
+                           ' A click on a field in either list enables its arrow.
+                           Options.ItemsSelector.lbxAvailableFields.SelectedIndex = 0
+                           Assert.True(Options.ItemsSelector.btnSelectTrack.Enabled)
+                           Options.ItemsSelector.lbxSelectedFields.SelectedIndex = 0
+                           Assert.True(Options.ItemsSelector.btnUnSelectTrack.Enabled)
                            Options.ItemsSelector.lbxSelectedFields.SelectedIndex = 1
                            Options.ItemsSelector.btnTrackUp.PerformClick()
                            Assert.Equal("/music\<Artist>\<Genre>\<Title>", Options.FilenameTemplate)

@@ -141,4 +141,10 @@ Public Module Device
         Info.DBConnection = "Data Source=" & Info.MusicDBFilename
         Main.GetType().GetMethod("UpdatePacemakerPresent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, New Object() {True, True})
     End Sub
+
+    ''' <summary>Sends the main window the message Windows sends when a device has been removed.</summary>
+    Public Sub Remove(ByVal Main As PMExplorer.fmMain)
+        Dim Removed As Message = Message.Create(Main.Handle, &H219, New IntPtr(&H8004), IntPtr.Zero)
+        Main.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, New Object() {Removed})
+    End Sub
 End Module

@@ -28,6 +28,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub DeviceComesAndGoesWhileTheEditorLibraryIsSelected()
+        WithMain(Sub(Main)
+                     Device.Attach(Main, NewFolder())
+                     Assert.True(Main.bbiSelectPacemaker.Enabled)
+                     Device.Remove(Main)
+                     Assert.False(Main.bbiSelectPacemaker.Enabled)
+                     Assert.Equal(LibraryType.Editor, Main.SelectedLibrary)
+                     Assert.True(Main.bbiViewDBTracks.Enabled AndAlso Main.bbiViewDBMixes.Enabled AndAlso Main.bbiViewDBCases.Enabled)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BrowseTracks()
         WithMain(Sub(Main)
                      Main.bbiViewDBTracks.PerformClick()
