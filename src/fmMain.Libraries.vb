@@ -1,8 +1,6 @@
 Imports System.Data.SQLite
-Imports DevExpress.XtraWizard
 Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraEditors
-Imports System.Runtime.InteropServices.Marshal
 Imports DevExpress.XtraGrid.Views.Grid
 
 Partial Public Class fmMain

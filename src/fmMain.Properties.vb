@@ -1,10 +1,6 @@
-Imports PMExplorer.PMEClasses
-Imports System.Data.SqlClient
 Imports DevExpress.XtraGrid.Views.Grid
-Imports DevExpress.XtraGrid.Views.BandedGrid
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
-Imports System.Data.Common
 
 Partial Public Class fmMain
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

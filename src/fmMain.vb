@@ -1,12 +1,8 @@
-Imports PMExplorer.PlayerEditorControlInterface
-Imports DevExpress.XtraLayout
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views
 Imports DevExpress.XtraGrid.Views.Grid
 Imports PMExplorer.fmMain.ApplicationMode
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports System.Xml.Serialization
 Imports PMExplorer.LargeRibbonButton.CustomRibbonControl
 Imports PMExplorer.LargeRibbonButton
 
