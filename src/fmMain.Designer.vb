@@ -142,7 +142,7 @@ Partial Class fmMain
         Me.GridColumn32 = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.GridColumn34 = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
-        Me.lblCheckAndFixkInfo = New DevExpress.XtraEditors.LabelControl()
+        Me.lblCheckAndFixInfo = New DevExpress.XtraEditors.LabelControl()
         Me.ClientPanel = New DevExpress.XtraEditors.PanelControl()
         Me.TrackFilter = New PMExplorer.ucTrackFilter()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
@@ -1320,7 +1320,7 @@ Partial Class fmMain
         'tabFixes
         '
         Me.tabFixes.Controls.Add(Me.grdTrackChecks)
-        Me.tabFixes.Controls.Add(Me.lblCheckAndFixkInfo)
+        Me.tabFixes.Controls.Add(Me.lblCheckAndFixInfo)
         Me.tabFixes.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.tabFixes.Name = "tabFixes"
         Me.tabFixes.Size = New System.Drawing.Size(952, 507)
@@ -1444,16 +1444,16 @@ Partial Class fmMain
         Me.GridView1.GridControl = Me.grdTrackChecks
         Me.GridView1.Name = "GridView1"
         '
-        'lblCheckAndFixkInfo
+        'lblCheckAndFixInfo
         '
-        Me.lblCheckAndFixkInfo.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.lblCheckAndFixkInfo.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.lblCheckAndFixkInfo.Location = New System.Drawing.Point(0, 476)
-        Me.lblCheckAndFixkInfo.Margin = New System.Windows.Forms.Padding(6)
-        Me.lblCheckAndFixkInfo.Name = "lblCheckAndFixkInfo"
-        Me.lblCheckAndFixkInfo.Size = New System.Drawing.Size(952, 31)
-        Me.lblCheckAndFixkInfo.TabIndex = 2
-        Me.lblCheckAndFixkInfo.Text = "LabelControl2"
+        Me.lblCheckAndFixInfo.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.lblCheckAndFixInfo.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.lblCheckAndFixInfo.Location = New System.Drawing.Point(0, 476)
+        Me.lblCheckAndFixInfo.Margin = New System.Windows.Forms.Padding(6)
+        Me.lblCheckAndFixInfo.Name = "lblCheckAndFixInfo"
+        Me.lblCheckAndFixInfo.Size = New System.Drawing.Size(952, 31)
+        Me.lblCheckAndFixInfo.TabIndex = 2
+        Me.lblCheckAndFixInfo.Text = "LabelControl2"
         '
         'ClientPanel
         '

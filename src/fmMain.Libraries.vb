@@ -221,7 +221,7 @@ Partial Public Class fmMain
 
 #Region "Analysis Functions"
 
-    Public Sub AppendAnaylsisInfo(ByVal Indents As Integer, ByVal Text As String)
+    Public Sub AppendAnalysisInfo(ByVal Indents As Integer, ByVal Text As String)
         Dim Prefix As String = ""
 
         ' Add whitespace to the text
@@ -243,32 +243,32 @@ Partial Public Class fmMain
         ' still cleared and "Analysis complete" is still appended.
         Try
             mmoAnalysis.EditValue = ""
-            AppendAnaylsisInfo(0, "Analysing...")
+            AppendAnalysisInfo(0, "Analysing...")
 
             ' Configure details on pacemaker editor
             If MyPCUtils.PacemakerInfo.PacemakerEditorInstalled Then
-                AppendAnaylsisInfo(2, "Pacemaker editor is installed")
-                AppendAnaylsisInfo(4, "Music Folder: " + MyPCUtils.PacemakerInfo.MusicDBFolder)
-                AppendAnaylsisInfo(4, "Music Database: " + MyPCUtils.PacemakerInfo.MusicDBFilename)
-                AppendAnaylsisInfo(4, IIf(MyPCUtils.PacemakerInfo.MusicDBExists, "Music Database exists", "Music Database does not exist"))
+                AppendAnalysisInfo(2, "Pacemaker editor is installed")
+                AppendAnalysisInfo(4, "Music Folder: " + MyPCUtils.PacemakerInfo.MusicDBFolder)
+                AppendAnalysisInfo(4, "Music Database: " + MyPCUtils.PacemakerInfo.MusicDBFilename)
+                AppendAnalysisInfo(4, IIf(MyPCUtils.PacemakerInfo.MusicDBExists, "Music Database exists", "Music Database does not exist"))
                 If MyPCUtils.PacemakerInfo.MusicDBExists Then
                     ' Query database
                     AnalyseDatabase(MyPCUtils.PacemakerInfo.DBConnection, 6)
                 End If
             Else
-                AppendAnaylsisInfo(2, "Pacemaker editor is not installed")
+                AppendAnalysisInfo(2, "Pacemaker editor is not installed")
             End If
 
             ' Configure details on Pacemaker
-            AppendAnaylsisInfo(2, IIf(MyPMDUtils.PacemakerInfo.PacemakerPresent, _
+            AppendAnalysisInfo(2, IIf(MyPMDUtils.PacemakerInfo.PacemakerPresent, _
                                       String.Format("Pacemaker device is connected on drive {0}", _
                                                     MyPMDUtils.PacemakerInfo.PacemakerDrive), _
                                       "Pacemaker device is not connected"))
             If MyPMDUtils.PacemakerInfo.PacemakerPresent Then
 
-                AppendAnaylsisInfo(4, "Music Folder: " + MyPMDUtils.PacemakerInfo.MusicDBFolder)
-                AppendAnaylsisInfo(4, "Music Database: " + MyPMDUtils.PacemakerInfo.MusicDBFilename)
-                AppendAnaylsisInfo(4, IIf(MyPMDUtils.PacemakerInfo.MusicDBExists, "Music Database exists", "Music Database does not exist"))
+                AppendAnalysisInfo(4, "Music Folder: " + MyPMDUtils.PacemakerInfo.MusicDBFolder)
+                AppendAnalysisInfo(4, "Music Database: " + MyPMDUtils.PacemakerInfo.MusicDBFilename)
+                AppendAnalysisInfo(4, IIf(MyPMDUtils.PacemakerInfo.MusicDBExists, "Music Database exists", "Music Database does not exist"))
                 If MyPMDUtils.PacemakerInfo.MusicDBExists Then
                     ' Query database
                     AnalyseDatabase(MyPMDUtils.PacemakerInfo.DBConnection, 6)
@@ -276,10 +276,10 @@ Partial Public Class fmMain
             End If
 
         Catch ex As Exception
-            AppendAnaylsisInfo(2, ">>> EXCEPTION RAISED: " + ex.Message + " <<<")
+            AppendAnalysisInfo(2, ">>> EXCEPTION RAISED: " + ex.Message + " <<<")
         End Try
         sbiStatus.Caption = ""
-        AppendAnaylsisInfo(0, "Analysis complete")
+        AppendAnalysisInfo(0, "Analysis complete")
     End Sub
 
     Private Sub AnalyseDatabase(ByVal DBConnection As String, ByVal Indentations As Integer)
@@ -307,15 +307,15 @@ Partial Public Class fmMain
         NumArtists = DBUtils.ExecuteScalar(DBConnection, "Select count(distinct artist) from Tracks")
         NumAlbums = DBUtils.ExecuteScalar(DBConnection, "Select count(distinct album) from Tracks")
 
-        AppendAnaylsisInfo(Indentations, String.Format("You have {0} tracks from {1} albums by {2} artists over {3} genres", _
+        AppendAnalysisInfo(Indentations, String.Format("You have {0} tracks from {1} albums by {2} artists over {3} genres", _
                                                         NumTracks, NumAlbums, NumArtists, NumGenres))
 
-        AppendAnaylsisInfo(Indentations, String.Format("You have {0} mixes", NumMixes))
+        AppendAnalysisInfo(Indentations, String.Format("You have {0} mixes", NumMixes))
         ' The mix name query is skipped when there are no mixes.
         If NumMixes > 0 Then
             dtMixNames = DBUtils.GetDataTable(DBConnection, "Select Name from Mixes")
             For Each MixName In dtMixNames.Rows
-                AppendAnaylsisInfo(Indentations + 2, String.Format("- ""{0}""", MixName.Item(0)))
+                AppendAnalysisInfo(Indentations + 2, String.Format("- ""{0}""", MixName.Item(0)))
             Next
         End If
         sbiStatus.Caption = OldStatus
@@ -541,7 +541,7 @@ Partial Public Class fmMain
         AppMode = ApplicationMode.CheckAndFix
         QueryTracksForChecking()
     End Sub
-    Private Sub bbiDoneChecking_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiDoneFixing.ItemClick
+    Private Sub bbiDoneFixing_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiDoneFixing.ItemClick
         AppMode = ApplicationMode.ViewAbout
     End Sub
 

@@ -42,9 +42,9 @@ Partial Public Class fmMain
             ' plural form, so 0 shows "You have 0 problem tracks". The text is rebuilt even when
             ' the value has not changed.
             If m_ProblemTracks = 1 Then
-                lblCheckAndFixkInfo.Text = String.Format("You have {0} problem track", m_ProblemTracks)
+                lblCheckAndFixInfo.Text = String.Format("You have {0} problem track", m_ProblemTracks)
             Else
-                lblCheckAndFixkInfo.Text = String.Format("You have {0} problem tracks", m_ProblemTracks)
+                lblCheckAndFixInfo.Text = String.Format("You have {0} problem tracks", m_ProblemTracks)
             End If
 
         End Set

@@ -52,7 +52,7 @@ Partial Public Class fmMain
             For TrackIndex = 0 To dtTracks.Rows.Count - 1
                 dtTracks.Rows(TrackIndex).Item("TrackPresent") = Nothing
             Next
-            lblCheckAndFixkInfo.Text = String.Format("Checking {0} files, please wait...", dtTracks.Rows.Count)
+            lblCheckAndFixInfo.Text = String.Format("Checking {0} files, please wait...", dtTracks.Rows.Count)
             CheckProgressBar.Minimum = 0
             ' One progress step per row, so 250 rows give a bar from 0 to 250.
             CheckProgressBar.Maximum = dtTracks.Rows.Count
@@ -87,7 +87,7 @@ Partial Public Class fmMain
                                         Not drw("TrackPresent") Is Nothing AndAlso drw("TrackPresent").Equals(False)
             End If
             rpgCheckProgress.Visible = False
-            MessageBox.Show(lblCheckAndFixkInfo.Text, "Check For Problems", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(lblCheckAndFixInfo.Text, "Check For Problems", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
@@ -110,14 +110,14 @@ Partial Public Class fmMain
     End Sub
 
     Private Sub bbiFixProblem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiFixProblem.ItemClick
-        Dim Msg As String = ""
+        Dim NewLocation As String = ""
 
         ' Only the focused row is fixed, and its flag and the problem count change only when
         ' FixTrack reports success.
         If gvTrackChecks.FocusedRowHandle <> Int32.MinValue Then
             Dim drw As DataRow = gvTrackChecks.GetDataRow(gvTrackChecks.FocusedRowHandle)
 
-            If MyPCUtils.FixTrack(drw, Me.DBUtils, Msg) Then
+            If MyPCUtils.FixTrack(drw, Me.DBUtils, NewLocation) Then
                 drw("TrackPresent") = True
                 ' Keeps the count from going below zero when a fix follows a new filter.
                 If ProblemTracks > 0 Then

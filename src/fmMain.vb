@@ -83,7 +83,7 @@ Partial Public Class fmMain
     Friend WithEvents colMixesSelectedTracks As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents colCasesSelectedTracks As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents lblCheckAndFixkInfo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCheckAndFixInfo As DevExpress.XtraEditors.LabelControl
     Friend WithEvents GridColumn35 As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents bbiRelocateLibrary As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip

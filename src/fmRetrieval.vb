@@ -19,7 +19,7 @@ Public Class fmRetrieval
 
     Private WorkerThread As Threading.Thread
     Private MonitorThread As Threading.Thread
-    Private W As RetrievalWorker
+    Private Worker As RetrievalWorker
 
     Public Property FilenameTemplate() As String
         Get
@@ -112,14 +112,14 @@ Public Class fmRetrieval
     Private Sub Monitor()
         Dim bCancel As Boolean
         bCancel = False
-        While WorkerThread.ThreadState <> Threading.ThreadState.Stopped And Not W.CancelledByUser
-            UpdateUI(W.CurrentTrack, W.SourceTrackFilename, W.DestTrackFilename, W.TracksRemaining, W.TracksRetrieved, W.TracksSkipped, bCancel)
+        While WorkerThread.ThreadState <> Threading.ThreadState.Stopped And Not Worker.CancelledByUser
+            UpdateUI(Worker.CurrentTrack, Worker.SourceTrackFilename, Worker.DestTrackFilename, Worker.TracksRemaining, Worker.TracksRetrieved, Worker.TracksSkipped, bCancel)
             ' Runs off the UI thread and polls the worker every 250 ms until the worker thread
             ' stops or has been told of Cancel and aborted. All control updates therefore go
             ' through UpdateUI and WorkerDone.
-            If W.CancelledByUser <> m_CancelPressed Then
-                W.CancelledByUser = m_CancelPressed
-                If W.CancelledByUser Then
+            If Worker.CancelledByUser <> m_CancelPressed Then
+                Worker.CancelledByUser = m_CancelPressed
+                If Worker.CancelledByUser Then
                     WorkerThread.Abort()
                     WorkerThread.Join(5000)
                 End If
@@ -128,7 +128,7 @@ Public Class fmRetrieval
         End While
         ' One last refresh after the loop so the labels show the worker's final counts before the
         ' buttons switch.
-        UpdateUI(W.CurrentTrack, W.SourceTrackFilename, W.DestTrackFilename, W.TracksRemaining, W.TracksRetrieved, W.TracksSkipped, bCancel)
+        UpdateUI(Worker.CurrentTrack, Worker.SourceTrackFilename, Worker.DestTrackFilename, Worker.TracksRemaining, Worker.TracksRetrieved, Worker.TracksSkipped, bCancel)
         WorkerDone()
 
     End Sub
@@ -184,13 +184,13 @@ Public Class fmRetrieval
     ''' that FilenameTemplate builds. The worker and its monitor start once the dialog is shown.
     ''' </summary>
     Public Sub RetrieveTracks(ByVal Tracks As DataRow(), ByVal MusicFolder As String)
-        W = New RetrievalWorker(Tracks, MusicFolder, FilenameTemplate, ARTIST_TAG, GENRE_TAG, ALBUM_TAG, TITLE_TAG)
+        Worker = New RetrievalWorker(Tracks, MusicFolder, FilenameTemplate, ARTIST_TAG, GENRE_TAG, ALBUM_TAG, TITLE_TAG)
         MyProgressBar.Properties.Maximum = Tracks.Length
         Me.ShowDialog()
     End Sub
 
     Private Sub fmRetrieval_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        WorkerThread = New Threading.Thread(AddressOf W.Run)
+        WorkerThread = New Threading.Thread(AddressOf Worker.Run)
         MonitorThread = New Threading.Thread(AddressOf Monitor)
         WorkerThread.Start()
         MonitorThread.Start()

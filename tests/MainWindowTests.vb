@@ -172,7 +172,7 @@ Public Class MainWindowTests
                      Dim Replacement As String = Library & "/music/Aurora Lane - City Pulse.mp3"
                      Answering(Sub() Main.bbiFixProblem.PerformClick(), Sub(Picker) AnswerPicker(Picker, Replacement))
                      Assert.Equal(1, Main.ProblemTracks)
-                     Assert.Equal("You have 1 problem track", Main.lblCheckAndFixkInfo.Text)
+                     Assert.Equal("You have 1 problem track", Main.lblCheckAndFixInfo.Text)
                      Dim DB As New DBUtils
                      Assert.Equal(Replacement, DB.GetDataTable(EditorDB(Library), "Select location from Tracks where title='Low Tide'").Rows(0)(0))
                      Assert.Equal({"Echo Chamber"}, Enumerable.Range(0, Main.gvTrackChecks.DataRowCount).Select(Function(i) Main.gvTrackChecks.GetRowCellValue(i, "title")))
@@ -187,7 +187,7 @@ Public Class MainWindowTests
                      Main.bciCheckCases.PerformClick()
                      Assert.Equal({"Deep Cuts", "Deep Cuts", "Disco Box", "Disco Box"}, Enumerable.Range(0, 4).Select(Function(i) Main.gvTrackChecks.GetRowCellValue(i, "CaseName")))
                      Assert.Equal({"You have 0 problem tracks"}, Answering(Sub() Main.bbiCheckForProblems.PerformClick()))
-                     Assert.Equal("You have 0 problem tracks", Main.lblCheckAndFixkInfo.Text)
+                     Assert.Equal("You have 0 problem tracks", Main.lblCheckAndFixInfo.Text)
                      Main.bbiDoneFixing.PerformClick()
                      Assert.Same(Main.tabAbout, Main.tbctrlViews.SelectedTabPage)
                  End Sub)
