@@ -42,8 +42,7 @@ Public Class DBUtils
         If SrcDate.IsDaylightSavingTime Then
             SrcDate = DateAdd(DateInterval.Hour, -1, SrcDate)
         End If
-        Dim juceTimestamp As Long = SrcDate.Subtract(New DateTime(1970, 1, 1)).TotalMilliseconds
-        Return juceTimestamp
+        Return SrcDate.Subtract(New DateTime(1970, 1, 1)).TotalMilliseconds
     End Function
 
     ''' <summary>

@@ -187,7 +187,6 @@ Partial Public Class fmMain
     End Function
 
     Private Sub bbiRetrieveFromPMD_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiRetrieveFromPMD.ItemClick
-        Dim TrackSet As Data.DataTable
         Dim Grid As GridView = GetCurrentGridView
 
         If Grid Is Nothing Then Exit Sub
@@ -218,7 +217,6 @@ Partial Public Class fmMain
                 Exit Sub
         End Select
 
-        TrackSet = DBUtils.dtTracks
         With New fmRetrievalOptions()
             .TrackCount = drws.Count
             If .ShowDialog = DialogResult.OK Then

@@ -39,7 +39,7 @@ Public Class fmRetrieval
             ' redraw unchanged text. The other setters follow the same rule.
             If m_DestTrackFilename <> value Then
                 m_DestTrackFilename = value
-                txtDestFilename.Text = m_DestTrackFilename.ToString
+                txtDestFilename.Text = m_DestTrackFilename
             End If
         End Set
     End Property
@@ -51,7 +51,7 @@ Public Class fmRetrieval
         Set(ByVal value As String)
             If m_SourceTrackFilename <> value Then
                 m_SourceTrackFilename = value
-                txtSourceFilename.Text = m_SourceTrackFilename.ToString
+                txtSourceFilename.Text = m_SourceTrackFilename
             End If
         End Set
     End Property
@@ -63,7 +63,7 @@ Public Class fmRetrieval
         Set(ByVal value As String)
             If m_CurrentTrack <> value Then
                 m_CurrentTrack = value
-                txtTrack.Text = m_CurrentTrack.ToString
+                txtTrack.Text = m_CurrentTrack
             End If
         End Set
     End Property

@@ -41,7 +41,7 @@ Public Class PCPacemakerInfo
     Public Sub New()
         MusicDBFolder = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & RoamingToniumSubFolder
         ' The editor counts as installed only when its roaming data folder exists.
-        PacemakerEditorInstalled = If(MusicDBFolder <> "" AndAlso Directory.Exists(MusicDBFolder), True, False)
+        PacemakerEditorInstalled = MusicDBFolder <> "" AndAlso Directory.Exists(MusicDBFolder)
         If PacemakerEditorInstalled Then
             MusicDBFilename = MusicDBFolder & "\" & DatabaseFilename
             MusicDBExists = File.Exists(MusicDBFilename)

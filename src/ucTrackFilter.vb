@@ -271,7 +271,7 @@ Public Class ucTrackFilter
             ' "All" row for this list was already added above. Rows are in ascending date_added
             ' order, so each displayed date keeps the first timestamp seen for it.
             For i As Integer = 1 To dtDateAdded.Rows.Count - 1
-                Dim d As Date = CDate(m_DBUtils.ConvertFromJuceTimestamp(dtDateAdded.Rows(i)("AddedDesc")).ToString)
+                Dim d As Date = m_DBUtils.ConvertFromJuceTimestamp(dtDateAdded.Rows(i)("AddedDesc"))
                 ' Dropping the time means all tracks added on the same day share one entry and one
                 ' display string.
                 Dim ds As String = d.Date.ToShortDateString
